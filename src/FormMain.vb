@@ -32,6 +32,9 @@ Public Class FormMain
                     ' appears on the seventh 500 ms tick, about 3.5 s later.
                     Timer3.Enabled = True
                     Drive_Time_out = 0
+                    ' Mono's SerialPort never raises DataReceived, so there Timer1 polls
+                    ' Sp_Receiving every 50 ms instead. On the .NET Framework the event alone does.
+                    Timer1.Enabled = Type.GetType("Mono.Runtime") IsNot Nothing
                 End If
 
             Catch ex As Exception
@@ -89,7 +92,7 @@ Public Class FormMain
         Me.Invoke(New EventHandler(AddressOf Sp_Receiving))
     End Sub
 
-    Private Sub Sp_Receiving()
+    Private Sub Sp_Receiving() Handles Timer1.Tick
         Try
             If SerialPort1.BytesToRead > 0 Then
                 ' Waits 50 ms so the rest of a reply can arrive before ReadExisting. This runs on
