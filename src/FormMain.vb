@@ -87,14 +87,16 @@ Public Class FormMain
 
 #Region "串口接收"
     Public Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
-        ' DataReceived is raised on a worker thread, so the handling is marshalled to the UI
-        ' thread, where Sp_Receiving can touch labels and sliders directly.
-        Me.Invoke(New EventHandler(AddressOf Sp_Receiving))
+        ' DataReceived is raised on a worker thread, so the handling is posted to the UI thread,
+        ' where Sp_Receiving can touch labels and sliders directly. It is posted without waiting,
+        ' since Close on the UI thread waits for this thread to return.
+        Me.BeginInvoke(New EventHandler(AddressOf Sp_Receiving))
     End Sub
 
     Private Sub Sp_Receiving() Handles Timer1.Tick
         Try
-            If SerialPort1.BytesToRead > 0 Then
+            ' A posted call can run after Close, when the port has nothing left to read.
+            If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then
                 ' Waits 50 ms so the rest of a reply can arrive before ReadExisting. This runs on
                 ' the UI thread, so the form stalls for that time.
                 Threading.Thread.Sleep(50)
@@ -111,11 +113,11 @@ Public Class FormMain
                 LR = New Integer(LenRece) {}
                 RL = New Integer(LenRece) {}
 
-                ' The expected form is "ATVOL,<value><CR>". The value is read from character 7, so
-                ' the prefix must start the text. Val stops at the CR. 12345 is shown as 12.345V.
-                If InStr(receiveData, "ATVOL,") > 0 Then
-                    I = InStr(7, receiveData, vbCr)
-                    Vol_value = Val(Mid(receiveData, 7, I)) '取探头电压
+                ' The expected form is "ATVOL,<value><CR>". The value is read from just after the prefix,
+                ' wherever it stands in the text. Val stops at the CR. 12345 is shown as 12.345V.
+                I = InStr(receiveData, "ATVOL,")
+                If I > 0 Then
+                    Vol_value = Val(Mid(receiveData, I + 6)) '取探头电压
                     LabelVol.Text = "探头电压：" & Math.Round(Vol_value / 1000, 3).ToString + "V"
                     ' Only a voltage report resets the Timer3 counter and marks the device
                     ' connected.
@@ -124,7 +126,12 @@ Public Class FormMain
                     Label10.ForeColor = Color.Green
 
 
-                ElseIf InStr(receiveData, "ATRST,") > 0 Then
+                End If
+                ' A restore reply can share the text with a voltage report, so it is checked on its
+                ' own and only its line, from the prefix to the CR, is parsed.
+                I = InStr(receiveData, "ATRST,")
+                If I > 0 Then
+                    receiveData = Mid(receiveData, I, InStr(I, receiveData & vbCr, vbCr) - I + 1)
                     ' InStr from each position returns the next comma. A position is kept only
                     ' when it grows, so RL(1..D) hold the comma positions in order.
                     For I = 1 To LenRece
@@ -141,7 +148,7 @@ Public Class FormMain
 
                     Next
 
-                    RL(D + 1) = InStr(D, receiveData, vbCr)
+                    RL(D + 1) = InStr(RL(D), receiveData, vbCr)
                     ' With no CR found the count drops by one, so such a reply fails the
                     ' eight-field check below.
                     If RL(D + 1) = 0 Then

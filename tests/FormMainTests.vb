@@ -97,6 +97,11 @@ Public Class FormMainTests
     <Fact>
     Public Sub Close_port_disables_the_controls()
         Open_Port()
+        ' DataReceived hands a reply on from its own thread, and Close on the form's thread waits
+        ' for that thread: the hand-on must not wait for the form in turn.
+        Dim receiver As New Threading.Thread(Sub() Window.SerialPort1_DataReceived(Window.SerialPort1, Nothing))
+        receiver.Start()
+        Assert.True(receiver.Join(2000))
         Window.SerialPortSW.PerformClick()
         Assert.Equal("打开串口", Window.SerialPortSW.Text)
         For Each control As Control In {Window.RadioButtonA, Window.RadioButtonC, Window.RadioButtonFG, Window.RadioButton50X, Window.RadioButton500X, Window.ButtonBKC, Window.GroupBoxA, Window.GroupBoxC, Window.GroupBoxFG}

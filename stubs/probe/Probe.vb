@@ -60,7 +60,8 @@ Module Probe
 
     ''' <summary>
     ''' Sends one message ended by CR, never within 300 ms of the one before, since the program
-    ''' keeps only the first message of what it reads at once. Nothing goes out once silent.
+    ''' takes at most one message of each kind from what it reads at once. Nothing goes out once
+    ''' silent.
     ''' </summary>
     Private Sub Send(ByVal message As String)
         SyncLock Send_Lock
