@@ -460,7 +460,7 @@ Public Class FormMain
         Call Serial_Send_F()
     End Sub
 
-    Private Sub ButtonDyF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFyD.Click
+    Private Sub ButtonFyD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFyD.Click
         If TrackBarF.Value < 1 Then
             TrackBarF.Value = 0
         Else
