@@ -100,7 +100,7 @@ Public Class FormMain
                 ' Waits 50 ms so the rest of a reply can arrive before ReadExisting. This runs on
                 ' the UI thread, so the form stalls for that time.
                 Threading.Thread.Sleep(50)
-                Dim receiveData As String = SerialPort1.ReadExisting.ToString '读取串口数据
+                Dim receiveData As String = SerialPort1.ReadExisting '读取串口数据
                 Dim I, LenRece, D As Integer
                 Dim LR(), RL(), State(8) As Integer
                 Dim Vol_value As Double
